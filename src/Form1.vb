@@ -53,11 +53,13 @@ Public Class Form1
 
             ' If the length is zero or unknown, Result stays empty and all four labels are
             ' cleared.
-            If (Req.GetResponse().ContentLength > 0) Then
-                Dim readStream As New StreamReader(Req.GetResponse().GetResponseStream())
-                Result = readStream.ReadToEnd()
-                readStream.Close()
-            End If
+            Using Resp As WebResponse = Req.GetResponse()
+                If (Resp.ContentLength > 0) Then
+                    Dim readStream As New StreamReader(Resp.GetResponseStream())
+                    Result = readStream.ReadToEnd()
+                    readStream.Close()
+                End If
+            End Using
         Catch ex As WebException
             Try
                 BackgroundWorker1.CancelAsync()
@@ -126,8 +128,8 @@ Public Class Form1
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        ' A cancelled run leaves the dot showing.
-        If e.Cancelled Then
+        ' A cancelled or failed run leaves the dot showing.
+        If e.Cancelled OrElse e.Error IsNot Nothing Then
         Else
             OvalShape1.Visible = False
         End If

@@ -81,8 +81,13 @@ Public Class FormTests
     Public Sub TimerTickLoadsChangedPlaylistOnWorker()
         File.WriteAllText(Playlist, FiveFields)
         Using form As Form1 = Start(Station)
-            File.WriteAllText(Playlist, "{""a"": ""W"", ""b"": ""X"", ""c"": ""Y"", ""d"": ""Z"", ""e"": ""E""}")
+            ' Two ticks with a zero-length answer; their connections must be free for the next tick.
+            File.WriteAllText(Playlist, "")
+            Dim loads As Integer = 0
+            AddHandler form.BackgroundWorker1.RunWorkerCompleted, Sub() loads += 1
             form.Timer1.Interval = 200
+            Assert.True(WaitFor(Function() loads >= 2))
+            File.WriteAllText(Playlist, "{""a"": ""W"", ""b"": ""X"", ""c"": ""Y"", ""d"": ""Z"", ""e"": ""E""}")
             Assert.True(WaitFor(Function() form.Label3.Text = "Z" AndAlso Not form.OvalShape1.Visible AndAlso Not form.BackgroundWorker1.IsBusy))
             form.Timer1.Stop()
             Assert.Equal("W|X|Y|Z", Labels(form))

@@ -58,22 +58,16 @@ Public Class FormTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub StartShowsFieldsZeroToThreeAndHidesDot()
-        File.WriteAllText(Playlist, FiveFields)
-        Using form As Form1 = Start(Station)
-            Assert.Equal("A|B|C|D", Labels(form))
-            Assert.False(form.OvalShape1.Visible)
-        End Using
-    End Sub
-
+    ' A short answer leaves the missing labels empty.
     <Theory>
+    <InlineData(FiveFields, "A|B|C|D")>
     <InlineData("{""a"": ""A"", ""b"": ""B""}", "A|B""}||")>
     <InlineData("", "|||")>
-    Public Sub ShortAnswerLeavesMissingLabelsEmpty(answer As String, expected As String)
+    Public Sub StartShowsFieldsZeroToThreeAndHidesDot(answer As String, expected As String)
         File.WriteAllText(Playlist, answer)
         Using form As Form1 = Start(Station)
             Assert.Equal(expected, Labels(form))
+            Assert.False(form.OvalShape1.Visible)
         End Using
     End Sub
 

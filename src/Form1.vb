@@ -1,7 +1,6 @@
 Imports System.ComponentModel
 Imports System.IO
 Imports System.Net
-Imports System.Threading.Thread
 
 Public Class Form1
 

@@ -48,7 +48,7 @@ Public Class Form1
         Dim Result As String = String.Empty
         Try
             Dim URI As New System.Uri("http://www.retromusic.cz/ajax.php?cont=vysilani-playlist")
-            Dim Req As System.Net.HttpWebRequest = DirectCast(WebRequest.Create(URI), System.Net.HttpWebRequest)
+            Dim Req As WebRequest = WebRequest.Create(URI)
 
             ' If the length is zero or unknown, Result stays empty and all four labels are
             ' cleared.
@@ -75,12 +75,12 @@ Public Class Form1
         Dim TEXT_3 As String
 
         Try
-            ' Fields are split at "\", \"" and each value is taken after "\": \"". For example,
+            ' Fields are split at `", "` and each value is taken after `": "`. For example,
             ' "a": "X", "b": "Y" gives field 1 "b": "Y", whose value starts at Y. A missing field
             ' leaves its label empty.
-            Result = Result.Replace(CChar("""") & ", " & CChar(""""), "|")
+            Result = Result.Replace(""", """, "|")
             TEXT_0 = Result.Split("|")(0)
-            TEXT_0 = TEXT_0.Replace(CChar("""") & ": " & CChar(""""), "|")
+            TEXT_0 = TEXT_0.Replace(""": """, "|")
             TEXT_0 = TEXT_0.Split("|")(1)
         Catch ex As Exception
             TEXT_0 = String.Empty
@@ -91,9 +91,9 @@ Public Class Form1
         ' Each block starts again from the raw response.
         Result = Result_Static
         Try
-            Result = Result.Replace(CChar("""") & ", " & CChar(""""), "|")
+            Result = Result.Replace(""", """, "|")
             TEXT_1 = Result.Split("|")(1)
-            TEXT_1 = TEXT_1.Replace(CChar("""") & ": " & CChar(""""), "|")
+            TEXT_1 = TEXT_1.Replace(""": """, "|")
             TEXT_1 = TEXT_1.Split("|")(1)
         Catch ex As Exception
             TEXT_1 = String.Empty
@@ -102,9 +102,9 @@ Public Class Form1
 
         Result = Result_Static
         Try
-            Result = Result.Replace(CChar("""") & ", " & CChar(""""), "|")
+            Result = Result.Replace(""", """, "|")
             TEXT_2 = Result.Split("|")(2)
-            TEXT_2 = TEXT_2.Replace(CChar("""") & ": " & CChar(""""), "|")
+            TEXT_2 = TEXT_2.Replace(""": """, "|")
             TEXT_2 = TEXT_2.Split("|")(1)
         Catch ex As Exception
             TEXT_2 = String.Empty
@@ -114,9 +114,9 @@ Public Class Form1
 
         Result = Result_Static
         Try
-            Result = Result.Replace(CChar("""") & ", " & CChar(""""), "|")
+            Result = Result.Replace(""", """, "|")
             TEXT_3 = Result.Split("|")(3)
-            TEXT_3 = TEXT_3.Replace(CChar("""") & ": " & CChar(""""), "|")
+            TEXT_3 = TEXT_3.Replace(""": """, "|")
             TEXT_3 = TEXT_3.Split("|")(1)
         Catch ex As Exception
             TEXT_3 = String.Empty
